@@ -25,7 +25,7 @@ Namespace Stubs
         Public Shared ReadOnly Property Atual As DadosExemplo
             Get
                 If moAtual Is Nothing Then
-                    Dim sArquivo As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(DadosExemplo).Assembly.Location), "DadosExemplo.xml")
+                    Dim sArquivo As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DadosExemplo.xml")
                     Using oArquivo As IO.Stream = IO.File.OpenRead(sArquivo)
                         moAtual = CType(New XmlSerializer(GetType(DadosExemplo)).Deserialize(oArquivo), DadosExemplo)
                     End Using
