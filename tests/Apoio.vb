@@ -29,8 +29,11 @@ Public MustInherit Class TesteTela
 
     ''' <summary>Opens the menu's form as the host does.</summary>
     Protected Function Abre(ByVal sMenu As String) As Form
-        Dim frmMenu As Form = oGeral.MenuClicado(sMenu)
-        oGeral.ShowForm(frmMenu, False)
+        Dim frmMenu As Form = Nothing
+        Executa(Sub()
+                    frmMenu = oGeral.MenuClicado(sMenu)
+                    oGeral.ShowForm(frmMenu, False)
+                End Sub)
         Return frmMenu
     End Function
 
