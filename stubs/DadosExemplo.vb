@@ -64,31 +64,36 @@ Namespace Stubs
                 oCreden.municipioED = Municipio(oCreden.k205CodMunic)
             Next
             For Each oFisc As FiscalizacaoWS.fiscalizacaoED In Fiscalizacoes
-                LigaCredenciado(oFisc)
-                oFisc.credenciadoED = Estabelecimento(oFisc.codClienteKgid200)
+                oFisc.credenciadoED = LigaCredenciado(oFisc)
                 oFisc.credenciadoProfissionalED = Profissional(oFisc.docIdentKgid205, oFisc.ufDocIdentKgid205)
             Next
             For Each oParte As CafProcessoAdministrativoWS.credenciadoCafED In Processos.SelectMany(Function(oProc) oProc.credenciadoCafLista)
-                LigaCredenciado(oParte)
-                oParte.credenciadoGidED = Estabelecimento(oParte.codClienteKgid200)
+                oParte.credenciadoGidED = LigaCredenciado(oParte)
                 oParte.credenciadoProfissionalED = Profissional(oParte.docIdentKgid205, oParte.ufDocIdentKgid205)
             Next
             For Each oHist As HistoricoFiscalizacaoWS.consultaHistoricoFiscED In Historico
-                LigaCredenciado(oHist)
-                Dim oCreden As FiscalizacaoWS.credenciadoED = Estabelecimento(oHist.codClienteKgid200)
-                oHist.credenciado = If(oCreden IsNot Nothing, oCreden.k200CodCliente & " - " & oCreden.k200NomeAbrev,
-                                       Profissional(oHist.docIdentKgid205, oHist.ufDocIdentKgid205)?.k205Nome)
+                oHist.credenciado = NomeCredenciado(LigaCredenciado(oHist), Profissional(oHist.docIdentKgid205, oHist.ufDocIdentKgid205))
             Next
         End Sub
 
-        ''' <summary>Sets the type of credenciado of a record that names an establishment or a professional.</summary>
-        Private Sub LigaCredenciado(ByVal oRegistro As Object)
-            If oRegistro.codClienteKgid200 <> 0 Then
-                oRegistro.tpCredenKgid213 = Estabelecimento(oRegistro.codClienteKgid200).tpCredenKgid213
+        ''' <summary>
+        ''' Sets the type of credenciado of a record that names an establishment or a professional;
+        ''' gives the establishment it names, Nothing for a professional.
+        ''' </summary>
+        Private Function LigaCredenciado(ByVal oRegistro As Object) As FiscalizacaoWS.credenciadoED
+            Dim oEstabelecimento As FiscalizacaoWS.credenciadoED = Estabelecimento(oRegistro.codClienteKgid200)
+            If oEstabelecimento IsNot Nothing Then
+                oRegistro.tpCredenKgid213 = oEstabelecimento.tpCredenKgid213
             Else
                 oRegistro.tpProfisKgid206 = TIPO_PROFISSIONAL
             End If
-        End Sub
+            Return oEstabelecimento
+        End Function
+
+        ''' <summary>How a credenciado is shown: "code - name" of an establishment, or a professional's name.</summary>
+        Public Shared Function NomeCredenciado(ByVal oEstabelecimento As FiscalizacaoWS.credenciadoED, ByVal oProfissional As FiscalizacaoWS.credenciadoProfissionalED) As String
+            Return If(oEstabelecimento IsNot Nothing, oEstabelecimento.k200CodCliente & " - " & oEstabelecimento.k200NomeAbrev, oProfissional?.k205Nome)
+        End Function
 
     End Class
 

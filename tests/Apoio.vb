@@ -115,6 +115,11 @@ Public MustInherit Class TesteTela
         Return Grade(oPai).Rows.Cast(Of DataGridViewRow).Select(Function(oLinha) Convert.ToString(oLinha.Cells(sColuna).Value)).ToList()
     End Function
 
+    ''' <summary>The texts of a row of the list, column by column.</summary>
+    Protected Shared Function Linha(ByVal oPai As Control, ByVal iLinha As Integer) As String()
+        Return Grade(oPai).Rows(iLinha).Cells.Cast(Of DataGridViewCell).Select(Function(oCelula) Convert.ToString(oCelula.Value)).ToArray()
+    End Function
+
     ''' <summary>Selects a row of the list as a click on it does.</summary>
     Protected Shared Sub Seleciona(ByVal oPai As Control, ByVal iLinha As Integer)
         Dim grdLista As DataGridView = Grade(oPai)

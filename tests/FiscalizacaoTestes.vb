@@ -9,30 +9,26 @@ Public Class FiscalizacaoTestes
         Assert.Empty(Clica(frmTela, "Localizar"))
     End Sub
 
-    Private Function Linha(ByVal iLinha As Integer) As String()
-        Return Grade(frmTela).Rows(iLinha).Cells.Cast(Of DataGridViewCell).Select(Function(oCelula) CStr(oCelula.Value)).ToArray()
-    End Function
-
     <Fact>
     Public Sub Localizar_PorTipo_ListaPaginasDe50ComAsColunasPreenchidas()
         LocalizaCFC()
         Assert.Equal(50, Grade(frmTela).Rows.Count)
-        Dim asLinha() As String = Linha(0)
+        Dim asLinha() As String = Linha(frmTela, 0)
         Assert.Equal({"2023/000001", "1001 - Autoescola Central", "16/01/2023", "Porto Alegre", "Equipe Serra", "Porto Alegre - 1",
                       "Concluída", "Programada", "5001"}, asLinha.Take(9))
         Assert.NotEqual("", asLinha(9))
         Assert.NotEqual("", asLinha(10))
         Assert.Equal({"18/01/2023", "", "2", "", "1", "6"}, asLinha.Skip(11))
-        Assert.Equal({"Cancelada", "On-Line"}, {Linha(1)(6), Linha(1)(12)})
-        Assert.Equal({"Cancelada", "Off-Line"}, {Linha(7)(6), Linha(7)(12)})
-        Assert.Equal({"Equipe Metropolitana", "Por Expediente - Denúncia", "1", "0"}, Linha(2).Where(Function(s, i) {4, 7, 13, 14}.Contains(i)))
-        Assert.Equal("Ana Souza", Linha(5)(4))
+        Assert.Equal({"Cancelada", "On-Line"}, {Linha(frmTela, 1)(6), Linha(frmTela, 1)(12)})
+        Assert.Equal({"Cancelada", "Off-Line"}, {Linha(frmTela, 7)(6), Linha(frmTela, 7)(12)})
+        Assert.Equal({"Equipe Metropolitana", "Por Expediente - Denúncia", "1", "0"}, Linha(frmTela, 2).Where(Function(s, i) {4, 7, 13, 14}.Contains(i)))
+        Assert.Equal("Ana Souza", Linha(frmTela, 5)(4))
         Assert.True(Botao(frmTela, "Mais").Enabled)
 
         Assert.Empty(Clica(frmTela, "Mais"))
         Assert.Equal(52, Grade(frmTela).Rows.Count)
         Assert.Equal(5052L, Controle(Of prLista)(frmTela, "prListaFiscalizacao").ItemED(51).nroIntFiscalizacao)
-        Assert.Equal("2024/000051", Linha(50)(0))
+        Assert.Equal("2024/000051", Linha(frmTela, 50)(0))
         Assert.False(Botao(frmTela, "Mais").Enabled)
         Assert.Contains(Todos(frmTela).OfType(Of Label), Function(lbl) lbl.Text = "52 itens listados")
     End Sub

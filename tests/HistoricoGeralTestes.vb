@@ -25,7 +25,7 @@ Public Class HistoricoGeralTestes
         Assert.Equal({"Fiscalização", "Expediente"}, Tipos())
         Assert.All(Coluna(frmTela, "credenciado"), Sub(s) Assert.Equal("1001 - Autoescola Central", s))
         Assert.Equal({"Fiscalização Programada", "2023/000001", "1001 - Autoescola Central", "Concluída", "16/01/2023", "18/01/2023", "Não", "Sim", "Não", ""},
-                     Grade(frmTela).Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value)))
+                     Linha(frmTela, 0))
         Assert.Equal("2023/000001", Coluna(frmTela, "fiscOrigem")(15))
         Assert.True(Botao(frmTela, "Critério Reincidente").Enabled)
 

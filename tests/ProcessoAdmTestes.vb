@@ -4,10 +4,6 @@ Public Class ProcessoAdmTestes
 
     Private ReadOnly frmTela As Form = Abre("mnuConProcAdm")
 
-    Private Function Linha(ByVal iLinha As Integer) As String()
-        Return Grade(frmTela).Rows(iLinha).Cells.Cast(Of DataGridViewCell).Select(Function(oCelula) Convert.ToString(oCelula.Value)).ToArray()
-    End Function
-
     Private Sub Localiza(ByVal sCombo As String, ByVal sItem As String)
         EscolheItem(Controle(Of Control)(frmTela, sCombo), sItem)
         Assert.Empty(Clica(frmTela, "Localizar"))
@@ -17,16 +13,16 @@ Public Class ProcessoAdmTestes
     Public Sub Localizar_PorTipo_ListaPaginasDe50ComNumeroPortariaEDatas()
         Localiza("cboTipoCredenciado", "CFC")
         Assert.Equal(50, Grade(frmTela).Rows.Count)
-        Assert.Equal({"2023/000100", "1001 - Autoescola Central", "Porto Alegre", "Aberto", "2023/0037", "01/02/2023", ""}, Linha(0))
-        Assert.Equal({"2023/000103", "1001 - Autoescola Central", "Porto Alegre", "Julgado", "2023/2048", "19/02/2023", "31/03/2023"}, Linha(3))
-        Assert.Equal({"2023/0005", "2023/0123"}, {Linha(1)(4), Linha(2)(4)})
+        Assert.Equal({"2023/000100", "1001 - Autoescola Central", "Porto Alegre", "Aberto", "2023/0037", "01/02/2023", ""}, Linha(frmTela, 0))
+        Assert.Equal({"2023/000103", "1001 - Autoescola Central", "Porto Alegre", "Julgado", "2023/2048", "19/02/2023", "31/03/2023"}, Linha(frmTela, 3))
+        Assert.Equal({"2023/0005", "2023/0123"}, {Linha(frmTela, 1)(4), Linha(frmTela, 2)(4)})
         Assert.True(Botao(frmTela, "Mais").Enabled)
 
         Assert.Empty(Clica(frmTela, "Mais"))
         Assert.Equal(55, Grade(frmTela).Rows.Count)
-        Assert.Equal({"2024/000156", "Diversos", "Porto Alegre"}, Linha(52).Take(3))
-        Assert.Equal({"2024/000157", "Diversos", "Diversos"}, Linha(53).Take(3))
-        Assert.Equal({"2024/000158", "Diversos", "Porto Alegre"}, Linha(54).Take(3))
+        Assert.Equal({"2024/000156", "Diversos", "Porto Alegre"}, Linha(frmTela, 52).Take(3))
+        Assert.Equal({"2024/000157", "Diversos", "Diversos"}, Linha(frmTela, 53).Take(3))
+        Assert.Equal({"2024/000158", "Diversos", "Porto Alegre"}, Linha(frmTela, 54).Take(3))
         Assert.False(Botao(frmTela, "Mais").Enabled)
     End Sub
 

@@ -99,8 +99,7 @@ Namespace PRCAFLIB
             Dim Data As Func(Of Date, String) = Function(dData) If(dData = Date.MinValue, "", dData.ToString("dd/MM/yyyy HH:mm"))
             Return New List(Of String) From {
                 "Fiscalização: " & oFisc.codAnoSeq & " (nº " & oFisc.nroIntFiscalizacao & ")",
-                "Credenciado: " & If(oFisc.credenciadoED IsNot Nothing, oFisc.credenciadoED.k200CodCliente & " - " & oFisc.credenciadoED.k200NomeAbrev,
-                                    oFisc.credenciadoProfissionalED?.k205Nome),
+                "Credenciado: " & DadosExemplo.NomeCredenciado(oFisc.credenciadoED, oFisc.credenciadoProfissionalED),
                 "Tipo: " & oDados.Descricao("TIPO_FISCALIZACAO", oFisc.codGddTipoFiscalizacao) &
                     "    Situação: " & oDados.Descricao("SITUACAO_FISCALIZ", oFisc.codGddSituacaoFiscaliz),
                 "Abertura: " & Data(oFisc.dthAbertura) & "    Encerramento: " & Data(oFisc.dthEncerramento),
