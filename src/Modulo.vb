@@ -33,6 +33,15 @@ Module Modulo
     End Function
 
     ''' <summary>
+    ''' Releases a service client once its calls are done or have failed: aborted when a failed
+    ''' call faulted its channel, closed otherwise. A client never created (Nothing) is left alone.
+    ''' </summary>
+    Public Sub FechaCliente(ByVal oCliente As Object)
+        If oCliente Is Nothing Then Return
+        If oCliente.State = ServiceModel.CommunicationState.Faulted Then oCliente.Abort() Else oCliente.Close()
+    End Sub
+
+    ''' <summary>
     ''' Formata uma hora em String. Entrada: 09:10:30. Saída: 09:10
     ''' </summary>
     ''' <param name="sHora">String com os valores de uma hora sem delimitadores ou com delimitadores.</param>
@@ -45,8 +54,9 @@ Module Modulo
             ' 0, so empty input formats as "00:00:00".
             sHora = Replace(sHora, ":", "")
             If NoSeconds Then
-                ' Four-digit input is expected here: "09:10" -> "0910" -> "09:10".
-                sHora = Format(Val(sHora), "0000")
+                ' Input with seconds is padded to six digits and the seconds dropped:
+                ' "09:10:30" -> "091030" -> "09:10"; "09:10" -> "0910" -> "09:10".
+                sHora = Format(Val(sHora), If(Len(sHora) > 4, "000000", "0000"))
                 Return sHora.Substring(0, 2) & ":" & sHora.Substring(2, 2)
             Else
                 ' Zero-padding restores a dropped leading zero: "9:10:30" -> "91030" ->

@@ -131,6 +131,7 @@ Public Class frmConsultaHistoricoCredenciados
     End Sub
 
     Private Sub AtualizaLista(ByVal bMais As Boolean)
+        Dim WSProxy As PRCAFLIB.FiscalizacaoWS.FiscalizacaoRNImplClient = Nothing
         Try
 
             Dim iCont As Integer
@@ -147,7 +148,7 @@ Public Class frmConsultaHistoricoCredenciados
                 iCont = 0
             End If
 
-            Dim WSProxy As New PRCAFLIB.FiscalizacaoWS.FiscalizacaoRNImplClient(PRCAFLIB.CCafGen.GetBind, PRCAFLIB.CCafGen.GetEndpointAddress("Fiscalizacao"))
+            WSProxy = New PRCAFLIB.FiscalizacaoWS.FiscalizacaoRNImplClient(PRCAFLIB.CCafGen.GetBind, PRCAFLIB.CCafGen.GetEndpointAddress("Fiscalizacao"))
 
             ' Session data is applied to this new proxy before pesquisaFiscalizacao is called.
             CCafGen.gSubSetaDadosSessao(WSProxy)
@@ -275,9 +276,12 @@ Public Class frmConsultaHistoricoCredenciados
                         End If
 
                         'Regiao
+                        sCount(5, iCont) = ""
                         If oFiscaizacao.tpProfisKgid206 = 14 Then
-                            sCount(5, iCont) = CStr(oFiscaizacao.credenciadoProfissionalED.municipioED.nomeMunicipioSede) & " - " & CStr(oFiscaizacao.credenciadoProfissionalED.municipioED.codigoRegiao)
-                        Else
+                            If Not oFiscaizacao.credenciadoProfissionalED.municipioED Is Nothing Then
+                                sCount(5, iCont) = CStr(oFiscaizacao.credenciadoProfissionalED.municipioED.nomeMunicipioSede) & " - " & CStr(oFiscaizacao.credenciadoProfissionalED.municipioED.codigoRegiao)
+                            End If
+                        ElseIf Not oFiscaizacao.credenciadoED.municipioED Is Nothing Then
                             sCount(5, iCont) = CStr(oFiscaizacao.credenciadoED.municipioED.nomeMunicipioSede) & " - " & CStr(oFiscaizacao.credenciadoED.municipioED.codigoRegiao)
                         End If
 
@@ -380,6 +384,8 @@ Public Class frmConsultaHistoricoCredenciados
             ' The error is rethrown with the same message. MenuClick and BotaoLocalizarEnvia
             ' report it through TrataErro.
             Throw New Exception(ex.Message, ex)
+        Finally
+            FechaCliente(WSProxy)
         End Try
     End Sub
 

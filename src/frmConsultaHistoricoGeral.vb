@@ -23,6 +23,7 @@ Partial Public Class frmConsultaHistoricoGeral
     End Sub
 
     Private Sub BtnLocalizar()
+        Dim client As PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient = Nothing
         Try
             Dim hist As PRCAFLIB.HistoricoFiscalizacaoWS.consultaHistoricoFiscED()
             Dim propriedades As PRCAFLIB.HistoricoFiscalizacaoWS.propriedadesLista
@@ -32,7 +33,7 @@ Partial Public Class frmConsultaHistoricoGeral
             prListaHistorico.LimpaLista()
 
             'intancia webservice consulta
-            Dim client As New PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient(PRCAFLIB.CCafGen.GetBind, PRCAFLIB.CCafGen.GetEndpointAddress("HistoricoFiscalizacao"))
+            client = New PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient(PRCAFLIB.CCafGen.GetBind, PRCAFLIB.CCafGen.GetEndpointAddress("HistoricoFiscalizacao"))
             PRCAFLIB.CCafGen.gSubSetaDadosSessao(client)
 
             Dim ed As New PRCAFLIB.HistoricoFiscalizacaoWS.consultaHistoricoFiscED
@@ -114,6 +115,8 @@ Partial Public Class frmConsultaHistoricoGeral
             End If
         Catch ex As Exception
             Call CFunGen.TrataErro(ex)
+        Finally
+            FechaCliente(client)
         End Try
     End Sub
 
@@ -187,7 +190,7 @@ Partial Public Class frmConsultaHistoricoGeral
                 End If
             End If
         Catch ex As Exception
-            Throw ex
+            Call CFunGen.TrataErro(ex)
         End Try
     End Sub
     Public Sub New()
@@ -202,10 +205,11 @@ Partial Public Class frmConsultaHistoricoGeral
         End Try
     End Sub
     Private Sub BtnCriterioReincidente()
+        Dim client As PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient = Nothing
         Try
             Dim hist As PRCAFLIB.HistoricoFiscalizacaoWS.historicoReincidenteED
 
-            Dim client As New PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient(PRCAFLIB.CCafGen.GetBind, PRCAFLIB.CCafGen.GetEndpointAddress("HistoricoFiscalizacao"))
+            client = New PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient(PRCAFLIB.CCafGen.GetBind, PRCAFLIB.CCafGen.GetEndpointAddress("HistoricoFiscalizacao"))
             PRCAFLIB.CCafGen.gSubSetaDadosSessao(client)
 
             hist = New PRCAFLIB.HistoricoFiscalizacaoWS.historicoReincidenteED()
@@ -223,6 +227,8 @@ Partial Public Class frmConsultaHistoricoGeral
 
         Catch ex As Exception
             Throw ex
+        Finally
+            FechaCliente(client)
         End Try
     End Sub
 

@@ -13,7 +13,11 @@ Public Class frmHistoricoCredenciado
         ' Without this flag the serializer leaves the number out of the request.
         oFisce.nroIntFiscalizacaoSpecified = True
         ' The server's record replaces the request object.
-        oFisce = oFiscRN.consulta(oFisce)
+        Try
+            oFisce = oFiscRN.consulta(oFisce)
+        Finally
+            FechaCliente(oFiscRN)
+        End Try
 
         Dim oGruposED As PRCAFLIB.FiscalizacaoWS.grupoFiscalizadoED() = oFisce.gruposFiscalizados
 

@@ -84,8 +84,9 @@ Public Class frmProcAdmConsultaTpCreden
 
 #Region "AtualizaLista"
     Private Sub AtualizaLista()
+        Dim lobjProcAdmWs As CafProcessoAdministrativoWS.CafProcessoAdministrativoRNImplClient = Nothing
         Try
-            Dim lobjProcAdmWs As New CafProcessoAdministrativoWS.CafProcessoAdministrativoRNImplClient(CCafGen.GetBind, CCafGen.GetEndpointAddress("CafProcessoAdministrativo"))
+            lobjProcAdmWs = New CafProcessoAdministrativoWS.CafProcessoAdministrativoRNImplClient(CCafGen.GetBind, CCafGen.GetEndpointAddress("CafProcessoAdministrativo"))
             Dim lPropriedadeLista As New CafProcessoAdministrativoWS.propriedadesLista
             Dim lProcAdmED As New CafProcessoAdministrativoWS.processoAdministrativoED
             Dim larrProcsAdmED() As CafProcessoAdministrativoWS.processoAdministrativoED
@@ -187,12 +188,15 @@ Public Class frmProcAdmConsultaTpCreden
                                 End If
                             Else
                                 ' With several parties, the party column always shows Diversos.
-                                ' The municipality column shows the first party's municipality
-                                ' when every party shares it, and Diversos otherwise. An empty
-                                ' party list leaves both cells as the service returned them.
+                                ' The municipality column shows the municipality of the first
+                                ' party with data when every party with data shares it, and
+                                ' Diversos otherwise. An empty party list leaves both cells as the
+                                ' service returned them.
                                 If larrProcsAdmED(i32Index).credenciadoCafLista.Length > 1 Then
                                     Dim lboDiverso As Boolean = False
-                                    Dim lstrMunic As String
+                                    ' Set to Nothing for each process: a local declared in a loop keeps
+                                    ' the last process's value otherwise.
+                                    Dim lstrMunic As String = Nothing
 
                                     If Not larrProcsAdmED(i32Index).credenciadoCafLista(0).credenciadoGidED Is Nothing Then
                                         lstrMunic = larrProcsAdmED(i32Index).credenciadoCafLista(0).credenciadoGidED.municipioED.k32NomeMunic
@@ -206,6 +210,7 @@ Public Class frmProcAdmConsultaTpCreden
                                     For i As Integer = 0 To larrProcsAdmED(i32Index).credenciadoCafLista.Length - 1
                                         If Not larrProcsAdmED(i32Index).credenciadoCafLista(i).credenciadoGidED Is Nothing Then
                                             Dim lProcAdm As CafProcessoAdministrativoWS.credenciadoCafED = larrProcsAdmED(i32Index).credenciadoCafLista(i)
+                                            If lstrMunic Is Nothing Then lstrMunic = lProcAdm.credenciadoGidED.municipioED.k32NomeMunic
                                             If lstrMunic.ToString <> lProcAdm.credenciadoGidED.municipioED.k32NomeMunic.ToString Then
                                                 lboDiverso = True
                                             End If
@@ -213,6 +218,7 @@ Public Class frmProcAdmConsultaTpCreden
                                         Else
                                             If Not larrProcsAdmED(i32Index).credenciadoCafLista(i).credenciadoProfissionalED Is Nothing Then
                                                 Dim lProcAdm As CafProcessoAdministrativoWS.credenciadoCafED = larrProcsAdmED(i32Index).credenciadoCafLista(i)
+                                                If lstrMunic Is Nothing Then lstrMunic = lProcAdm.credenciadoProfissionalED.municipioED.k32NomeMunic
                                                 If lstrMunic.ToString <> lProcAdm.credenciadoProfissionalED.municipioED.k32NomeMunic.ToString Then
                                                     lboDiverso = True
                                                 End If
@@ -249,6 +255,8 @@ Public Class frmProcAdmConsultaTpCreden
         Catch ex As Exception
             'throw nova exceção
             Throw New Exception(ex.Message, ex)
+        Finally
+            FechaCliente(lobjProcAdmWs)
         End Try
     End Sub
 #End Region

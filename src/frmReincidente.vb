@@ -22,9 +22,9 @@ Public Class frmReincidente
     Public Sub CarregaForm(ByVal oHistReincidenteED As PRCAFLIB.HistoricoFiscalizacaoWS.historicoReincidenteED, ByVal sNomeCreden As String)
 
 
+        Dim oHistReincidenteRN As PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient = Nothing
         Try
 
-            Dim oHistReincidenteRN As PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient
             oHistReincidenteRN = New PRCAFLIB.HistoricoFiscalizacaoWS.HistoricoFiscalizacaoRNImplClient(PRCAFLIB.CCafGen.GetBind, PRCAFLIB.CCafGen.GetEndpointAddress("HistoricoFiscalizacao"))
             ' Session data must be set on the client before the service call.
             PRCAFLIB.CCafGen.gSubSetaDadosSessao(oHistReincidenteRN)
@@ -138,6 +138,8 @@ Public Class frmReincidente
 
         Catch ex As Exception
             CFunGen.TrataErro(ex)
+        Finally
+            FechaCliente(oHistReincidenteRN)
         End Try
 
     End Sub

@@ -42,6 +42,10 @@ Public Class FiscalizacaoTestes
         Assert.Equal({"Pedro Alves", "Pedro Alves", "Pedro Alves"}, Coluna(frmTela, "credenciado"))
         Assert.Equal("Porto Alegre - 1", Coluna(frmTela, "regiao")(0))
 
+        Clica(frmTela, "...", Escolhe("Pátio Litoral"))
+        Assert.Empty(Clica(frmTela, "Localizar"))
+        Assert.Equal({"4002 - Pátio Litoral", "", ""}, {Coluna(frmTela, "credenciado")(0), Coluna(frmTela, "municipio")(0), Coluna(frmTela, "regiao")(0)})
+
         Clica(frmTela, "...")
         Assert.Equal("", txtCredenciado.Text)
         Assert.Null(txtCredenciado.Tag)

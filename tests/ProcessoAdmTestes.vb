@@ -38,6 +38,10 @@ Public Class ProcessoAdmTestes
         Assert.Equal({"Pedro Alves", "Diversos"}, Coluna(frmTela, "Credenciado"))
         Assert.Equal({"Porto Alegre", "Porto Alegre"}, Coluna(frmTela, "Municipio"))
 
+        Clica(frmTela, "...", Escolhe("CRVA Santa Maria"))
+        Localiza("cboSituacao", "")
+        Assert.Equal({"2024/000160", "Diversos", "Santa Maria"}, Linha(frmTela, 0).Take(3))
+
         Controle(Of prTextBox)(frmTela, "txtCredenciado").Text = ""
         Localiza("cmbMunicipio", "Canoas")
         Assert.Equal({"2001 - CRVA Canoas", "Diversos"}, Coluna(frmTela, "Credenciado"))

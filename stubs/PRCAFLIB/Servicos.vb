@@ -1,7 +1,8 @@
 ' Stand-ins of PRCAFLIB's clients of the remote services (FiscalizacaoWS, CafProcessoAdministrativoWS,
 ' HistoricoFiscalizacaoWS) and their data types, with the members the module reads. The services
 ' can't be had: these answer from the sample data (DadosExemplo.xml), filtering and paging for real,
-' and refuse a client that CCafGen.gSubSetaDadosSessao has not given the logged-on session.
+' and refuse a client that CCafGen.gSubSetaDadosSessao has not given the logged-on session, or one
+' already closed.
 Imports System.ServiceModel
 Imports System.ServiceModel.Channels
 Imports Stubs
@@ -11,11 +12,22 @@ Namespace PRCAFLIB
     ''' <summary>What the three service clients share: the session and the paging of a result.</summary>
     Public MustInherit Class ClienteServico
         Public Property Sessao As PRD1LibNET.CMTM
+        Public Property State As CommunicationState = CommunicationState.Created
 
         Protected Sub New(ByVal oBinding As Binding, ByVal oEndereco As EndpointAddress)
         End Sub
 
+        ''' <summary>Releases the client: it makes no further call.</summary>
+        Public Sub Close()
+            State = CommunicationState.Closed
+        End Sub
+
+        Public Sub Abort()
+            State = CommunicationState.Closed
+        End Sub
+
         Protected Sub VerificaSessao()
+            If State = CommunicationState.Closed Then Throw New ObjectDisposedException(Me.GetType().Name, "O cliente do serviço já foi fechado.")
             If Sessao Is Nothing Then Throw New FaultException("Sessão não informada: o serviço recusa a chamada.")
         End Sub
 
@@ -40,9 +52,9 @@ Namespace PRCAFLIB
                    (Not oFiltro.tpCredenKgid213Specified OrElse oRegistro.tpCredenKgid213 = oFiltro.tpCredenKgid213)
         End Function
 
-        ''' <summary>The municipality of the credenciado that a record names.</summary>
+        ''' <summary>The municipality of the credenciado that a record names; 0 when it names none known.</summary>
         Protected Shared Function MunicipioDe(ByVal oEstabelecimento As FiscalizacaoWS.credenciadoED, ByVal oProfissional As FiscalizacaoWS.credenciadoProfissionalED) As Integer
-            Return If(oEstabelecimento IsNot Nothing, oEstabelecimento.k200CodMunic, oProfissional.k205CodMunic)
+            Return If(oEstabelecimento IsNot Nothing, oEstabelecimento.k200CodMunic, If(oProfissional?.k205CodMunic, 0))
         End Function
     End Class
 
