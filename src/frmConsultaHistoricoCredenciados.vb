@@ -156,8 +156,6 @@ Public Class frmConsultaHistoricoCredenciados
             Dim oEmpresaED As FiscalizacaoWS.fiscalizacaoED = New FiscalizacaoWS.fiscalizacaoED
             Dim oPropriedades As New FiscalizacaoWS.propriedadesLista
             Dim bTemCriterio As Boolean = False
-            Dim bMunicipioSelecionado As Boolean = False
-            Dim bConTemPerm As Boolean = True
 
 
             oPropriedades.primeiro = miContinuacao
@@ -197,9 +195,6 @@ Public Class frmConsultaHistoricoCredenciados
                 ' another type fails here.
                 oEmpresaED.codMunicipioPesquisa = cmbMunicipio.SelectedItem.codigoMunicipio
                 oEmpresaED.codMunicipioPesquisaSpecified = True
-                If bTemCriterio = False Then
-                    bMunicipioSelecionado = True
-                End If
                 bTemCriterio = True
             End If
 
@@ -214,146 +209,146 @@ Public Class frmConsultaHistoricoCredenciados
 
                 If (listaFiscalizacoes.Count > 0) Then
 
-                    Dim oFiscaizacao As FiscalizacaoWS.fiscalizacaoED
-                    Dim sCount As String(,) = Nothing
+                    Dim oFiscalizacao As FiscalizacaoWS.fiscalizacaoED
+                    Dim sCelulas As String(,) = Nothing
 
                     ' iCont is reused as the loop index, so the value set above is not used here.
                     For iCont = 0 To listaFiscalizacoes.Length - 1
 
-                        oFiscaizacao = listaFiscalizacoes(iCont)
+                        oFiscalizacao = listaFiscalizacoes(iCont)
 
                         ' ReDim Preserve can only grow the last dimension, so rows run along the
                         ' second index. The 17 slots (0 to 16) must stay in the same order as the
                         ' 17 columns added in the designer.
-                        ReDim Preserve sCount(16, iCont)
+                        ReDim Preserve sCelulas(16, iCont)
 
-                        sCount(0, iCont) = oFiscaizacao.codAnoSeq.ToString
+                        sCelulas(0, iCont) = oFiscalizacao.codAnoSeq.ToString
 
                         ' If both tpProfisKgid206 and tpCredenKgid213 are non-zero, neither branch
                         ' runs and column 1 stays empty.
-                        If oFiscaizacao.tpProfisKgid206 = 0 Then
-                            sCount(1, iCont) = CStr(oFiscaizacao.credenciadoED.k200CodCliente) & " - " & CStr(oFiscaizacao.credenciadoED.k200NomeAbrev)
-                        ElseIf oFiscaizacao.tpCredenKgid213 = 0 Then
+                        If oFiscalizacao.tpProfisKgid206 = 0 Then
+                            sCelulas(1, iCont) = oFiscalizacao.credenciadoED.k200CodCliente & " - " & oFiscalizacao.credenciadoED.k200NomeAbrev
+                        ElseIf oFiscalizacao.tpCredenKgid213 = 0 Then
 
-                            If oFiscaizacao.tpProfisKgid206 = 14 Then
-                                sCount(1, iCont) = CStr(oFiscaizacao.credenciadoProfissionalED.k205Nome)
+                            If oFiscalizacao.tpProfisKgid206 = 14 Then
+                                sCelulas(1, iCont) = oFiscalizacao.credenciadoProfissionalED.k205Nome
                             Else
-                                sCount(1, iCont) = CStr(oFiscaizacao.credenciadoED.k200RzSocial)
+                                sCelulas(1, iCont) = oFiscalizacao.credenciadoED.k200RzSocial
                             End If
                         End If
 
-                        sCount(2, iCont) = CDate(oFiscaizacao.dthAbertura).ToString("dd/MM/yyyy")
+                        sCelulas(2, iCont) = oFiscalizacao.dthAbertura.ToString("dd/MM/yyyy")
 
-                        sCount(3, iCont) = ""
-                        If Not oFiscaizacao.credenciadoED Is Nothing Then
+                        sCelulas(3, iCont) = ""
+                        If Not oFiscalizacao.credenciadoED Is Nothing Then
 
-                            If Not oFiscaizacao.credenciadoED.municipioED Is Nothing Then
-                                sCount(3, iCont) = CStr(oFiscaizacao.credenciadoED.municipioED.k32NomeMunic)
+                            If Not oFiscalizacao.credenciadoED.municipioED Is Nothing Then
+                                sCelulas(3, iCont) = oFiscalizacao.credenciadoED.municipioED.k32NomeMunic
                             End If
 
-                        ElseIf Not oFiscaizacao.credenciadoProfissionalED Is Nothing Then
-                            If Not oFiscaizacao.credenciadoProfissionalED.municipioED Is Nothing Then
-                                sCount(3, iCont) = CStr(oFiscaizacao.credenciadoProfissionalED.municipioED.k32NomeMunic)
+                        ElseIf Not oFiscalizacao.credenciadoProfissionalED Is Nothing Then
+                            If Not oFiscalizacao.credenciadoProfissionalED.municipioED Is Nothing Then
+                                sCelulas(3, iCont) = oFiscalizacao.credenciadoProfissionalED.municipioED.k32NomeMunic
                             End If
                         End If
 
                         '--- Equipe/Fiscal
-                        sCount(4, iCont) = ""
-                        If oFiscaizacao.codGddTipoFiscalizacao = 1 Then
+                        sCelulas(4, iCont) = ""
+                        If oFiscalizacao.codGddTipoFiscalizacao = 1 Then
                             Dim oEquipeRN As New EquipeRN
-                            sCount(4, iCont) = CStr(oEquipeRN.BuscaNomeEquipe(oFiscaizacao.nroIntEquipe))
+                            sCelulas(4, iCont) = oEquipeRN.BuscaNomeEquipe(oFiscalizacao.nroIntEquipe)
 
-                        ElseIf oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao IsNot Nothing Then
-                            If oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntEquipe > 0 Then
+                        ElseIf oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao IsNot Nothing Then
+                            If oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntEquipe > 0 Then
                                 Dim oEquipeRN As New EquipeRN
-                                sCount(4, iCont) = CStr(oEquipeRN.BuscaNomeEquipe(oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntEquipe))
+                                sCelulas(4, iCont) = oEquipeRN.BuscaNomeEquipe(oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntEquipe)
 
-                            ElseIf oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntFiscal > 0 Then
+                            ElseIf oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntFiscal > 0 Then
                                 Dim oFiscalRN As New FiscalRN()
-                                sCount(4, iCont) = CStr(oFiscalRN.ConsultaNomeFiscal(oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntFiscal))
+                                sCelulas(4, iCont) = oFiscalRN.ConsultaNomeFiscal(oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntFiscal)
                             End If
 
                         End If
 
                         'Regiao
-                        sCount(5, iCont) = ""
-                        If oFiscaizacao.tpProfisKgid206 = 14 Then
-                            If Not oFiscaizacao.credenciadoProfissionalED.municipioED Is Nothing Then
-                                sCount(5, iCont) = CStr(oFiscaizacao.credenciadoProfissionalED.municipioED.nomeMunicipioSede) & " - " & CStr(oFiscaizacao.credenciadoProfissionalED.municipioED.codigoRegiao)
+                        sCelulas(5, iCont) = ""
+                        If oFiscalizacao.tpProfisKgid206 = 14 Then
+                            If Not oFiscalizacao.credenciadoProfissionalED.municipioED Is Nothing Then
+                                sCelulas(5, iCont) = oFiscalizacao.credenciadoProfissionalED.municipioED.nomeMunicipioSede & " - " & oFiscalizacao.credenciadoProfissionalED.municipioED.codigoRegiao
                             End If
-                        ElseIf Not oFiscaizacao.credenciadoED.municipioED Is Nothing Then
-                            sCount(5, iCont) = CStr(oFiscaizacao.credenciadoED.municipioED.nomeMunicipioSede) & " - " & CStr(oFiscaizacao.credenciadoED.municipioED.codigoRegiao)
+                        ElseIf Not oFiscalizacao.credenciadoED.municipioED Is Nothing Then
+                            sCelulas(5, iCont) = oFiscalizacao.credenciadoED.municipioED.nomeMunicipioSede & " - " & oFiscalizacao.credenciadoED.municipioED.codigoRegiao
                         End If
 
-                        sCount(6, iCont) = goTrataBD.DescrDominio("SITUACAO_FISCALIZ", oFiscaizacao.codGddSituacaoFiscaliz)
-                        sCount(7, iCont) = goTrataBD.DescrDominio("TIPO_FISCALIZACAO", oFiscaizacao.codGddTipoFiscalizacao)
+                        sCelulas(6, iCont) = goTrataBD.DescrDominio("SITUACAO_FISCALIZ", oFiscalizacao.codGddSituacaoFiscaliz)
+                        sCelulas(7, iCont) = goTrataBD.DescrDominio("TIPO_FISCALIZACAO", oFiscalizacao.codGddTipoFiscalizacao)
 
                         ' For type 2 with an originating expediente, the type text is replaced by
                         ' type plus expediente type.
-                        If oFiscaizacao.codGddTipoFiscalizacao = 2 Then
-                            If Not oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao Is Nothing Then
-                                If Not oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao.expedienteAux Is Nothing Then
+                        If oFiscalizacao.codGddTipoFiscalizacao = 2 Then
+                            If Not oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao Is Nothing Then
+                                If Not oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao.expedienteAux Is Nothing Then
                                     Dim sCodGddTipoExpediente As String
-                                    sCodGddTipoExpediente = goTrataBD.DescrDominio("TIPO_FISCALIZACAO", oFiscaizacao.codGddTipoFiscalizacao) & " - " & goTrataBD.DescrDominio("TIPO_EXPEDIENTE", oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao.expedienteAux.codGddTipoExpediente)
-                                    sCount(7, iCont) = sCodGddTipoExpediente
+                                    sCodGddTipoExpediente = goTrataBD.DescrDominio("TIPO_FISCALIZACAO", oFiscalizacao.codGddTipoFiscalizacao) & " - " & goTrataBD.DescrDominio("TIPO_EXPEDIENTE", oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao.expedienteAux.codGddTipoExpediente)
+                                    sCelulas(7, iCont) = sCodGddTipoExpediente
                                 End If
                             End If
                         End If
 
-                        sCount(8, iCont) = oFiscaizacao.nroIntFiscalizacao.ToString
+                        sCelulas(8, iCont) = oFiscalizacao.nroIntFiscalizacao.ToString
 
                         ' Year 1 is the default DateTime, meaning the date was never set. It is
                         ' shown as blank.
-                        If Not CDate(oFiscaizacao.dthCargaOffline).Year.Equals(1) Then
-                            sCount(9, iCont) = oFiscaizacao.dthCargaOffline.ToString
+                        If Not oFiscalizacao.dthCargaOffline.Year.Equals(1) Then
+                            sCelulas(9, iCont) = oFiscalizacao.dthCargaOffline.ToString
                         Else
-                            sCount(9, iCont) = ""
+                            sCelulas(9, iCont) = ""
                         End If
 
-                        If Not CDate(oFiscaizacao.dthCargaOnline).Year.Equals(1) Then
-                            sCount(10, iCont) = oFiscaizacao.dthCargaOnline.ToString
+                        If Not oFiscalizacao.dthCargaOnline.Year.Equals(1) Then
+                            sCelulas(10, iCont) = oFiscalizacao.dthCargaOnline.ToString
                         Else
-                            sCount(10, iCont) = ""
+                            sCelulas(10, iCont) = ""
                         End If
 
-                        If Not CDate(oFiscaizacao.dthEncerramento).Year.Equals(1) Then
-                            sCount(11, iCont) = CDate(oFiscaizacao.dthEncerramento).ToString("dd/MM/yyyy")
+                        If Not oFiscalizacao.dthEncerramento.Year.Equals(1) Then
+                            sCelulas(11, iCont) = oFiscalizacao.dthEncerramento.ToString("dd/MM/yyyy")
                         Else
-                            sCount(11, iCont) = ""
+                            sCelulas(11, iCont) = ""
                         End If
 
                         'Canceladapor
-                        If Not CDate(oFiscaizacao.dthCargaOnline).Year.Equals(1) Then
-                            If oFiscaizacao.codGddSituacaoFiscaliz = 4 Then
-                                sCount(12, iCont) = "Off-Line"
+                        If Not oFiscalizacao.dthCargaOnline.Year.Equals(1) Then
+                            If oFiscalizacao.codGddSituacaoFiscaliz = 4 Then
+                                sCelulas(12, iCont) = "Off-Line"
                             Else
-                                sCount(12, iCont) = ""
+                                sCelulas(12, iCont) = ""
                             End If
-                        ElseIf oFiscaizacao.codGddSituacaoFiscaliz = 4 Then
-                            sCount(12, iCont) = "On-Line"
+                        ElseIf oFiscalizacao.codGddSituacaoFiscaliz = 4 Then
+                            sCelulas(12, iCont) = "On-Line"
                         Else
-                            sCount(12, iCont) = ""
+                            sCelulas(12, iCont) = ""
                         End If
 
                         ' The hidden columns 13 and 14 take the inspection's own team for type 1.
                         ' Otherwise they come from the originating distribution.
-                        If oFiscaizacao.codGddTipoFiscalizacao = 1 Then
-                            sCount(13, iCont) = oFiscaizacao.nroIntEquipe.ToString
-                            sCount(14, iCont) = ""
-                        ElseIf Not oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao Is Nothing Then
-                            sCount(13, iCont) = oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntEquipe.ToString
-                            sCount(14, iCont) = oFiscaizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntFiscal.ToString
+                        If oFiscalizacao.codGddTipoFiscalizacao = 1 Then
+                            sCelulas(13, iCont) = oFiscalizacao.nroIntEquipe.ToString
+                            sCelulas(14, iCont) = ""
+                        ElseIf Not oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao Is Nothing Then
+                            sCelulas(13, iCont) = oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntEquipe.ToString
+                            sCelulas(14, iCont) = oFiscalizacao.distribuicaoExpedienteEDOrigemFiscalizacao.nroIntFiscal.ToString
                         Else
-                            sCount(13, iCont) = ""
-                            sCount(14, iCont) = ""
+                            sCelulas(13, iCont) = ""
+                            sCelulas(14, iCont) = ""
                         End If
 
-                        sCount(15, iCont) = oFiscaizacao.tpCredenKgid213.ToString
-                        sCount(16, iCont) = oFiscaizacao.codGddSituacaoFiscaliz.ToString
+                        sCelulas(15, iCont) = oFiscalizacao.tpCredenKgid213.ToString
+                        sCelulas(16, iCont) = oFiscalizacao.codGddSituacaoFiscaliz.ToString
 
                     Next
 
-                    prListaFiscalizacao.AddElemento(sCount, False)
+                    prListaFiscalizacao.AddElemento(sCelulas, False)
 
                     For iCont = listaFiscalizacoes.Length - 1 To 0 Step -1
                         ' Rows are zero-based, and earlier pages stay in the grid. So the entity
