@@ -46,7 +46,7 @@ Public Class frmProcAdmConsultaTpCreden
             If (Me.cboTipoCredenciado.SelectedIndex <= 0) Then
                 lClassPesquisa = lFormPesquisa.CarregaForm("CONS-PROC-ADM", frmPesquisaCredenciado.enTipoPesquisaProfissional.Ambos)
             Else
-                lClassPesquisa = lFormPesquisa.CarregaForm("CONS-PROC-ADM", Me.cboTipoCredenciado.SelectedItem(), frmPesquisaCredenciado.enTipoPesquisaProfissional.Ambos)
+                lClassPesquisa = lFormPesquisa.CarregaForm("CONS-PROC-ADM", Me.cboTipoCredenciado.SelectedItem, frmPesquisaCredenciado.enTipoPesquisaProfissional.Ambos)
             End If
 
             ' The previous choice is cleared first, so a cancelled or empty lookup leaves no party
@@ -100,16 +100,16 @@ Public Class frmProcAdmConsultaTpCreden
             Dim lTemCriterios As Boolean = False
 
             If (Not cboTipoCredenciado.SelectedItem Is Nothing) And (Not cboTipoCredenciado.Text.Equals("")) Then
-                Dim i32CodTipoPROFISS As Integer = cboTipoCredenciado.SelectedItem.CodigoTpCredenciado
+                Dim i32CodTipoCreden As Integer = cboTipoCredenciado.SelectedItem.CodigoTpCredenciado
                 ' Code 14 is sent in the professional-type field, and every other code goes in the
                 ' accreditation-type field. Only one of the two is ever set.
-                If i32CodTipoPROFISS = 14 Then
-                    lProcAdmED.credenciadoEDPesquisa.tpProfisKgid206 = i32CodTipoPROFISS
+                If i32CodTipoCreden = 14 Then
+                    lProcAdmED.credenciadoEDPesquisa.tpProfisKgid206 = i32CodTipoCreden
                     ' WCF serializes an optional value field only when its Specified flag is True.
                     ' Without the flag, the filter would not reach the service.
                     lProcAdmED.credenciadoEDPesquisa.tpProfisKgid206Specified = True
                 Else
-                    lProcAdmED.credenciadoEDPesquisa.tpCredenKgid213 = i32CodTipoPROFISS
+                    lProcAdmED.credenciadoEDPesquisa.tpCredenKgid213 = i32CodTipoCreden
                     lProcAdmED.credenciadoEDPesquisa.tpCredenKgid213Specified = True
                 End If
                 lTemCriterios = True
@@ -168,9 +168,9 @@ Public Class frmProcAdmConsultaTpCreden
                         For i32Index As Integer = 0 To larrProcsAdmED.Length - 1
 
                             'Popula a Portaria
-                            prlProcAdm.Item("Portaria", i32Cont) = prlProcAdm.Item("Portaria", i32Cont) & CStr(larrProcsAdmED(i32Index).anoPortaria) & "/" & _
+                            prlProcAdm.Item("Portaria", i32Cont) = prlProcAdm.Item("Portaria", i32Cont) & larrProcsAdmED(i32Index).anoPortaria & "/" & _
                                                                     Strings.StrDup(4 - larrProcsAdmED(i32Index).nroPortaria.ToString.Length, "0") & _
-                                                                    CStr(larrProcsAdmED(i32Index).nroPortaria)
+                                                                    larrProcsAdmED(i32Index).nroPortaria
 
                             'Popula o Credenciado
                             If larrProcsAdmED(i32Index).credenciadoCafLista.Length = 1 Then
@@ -209,20 +209,18 @@ Public Class frmProcAdmConsultaTpCreden
 
                                     For i As Integer = 0 To larrProcsAdmED(i32Index).credenciadoCafLista.Length - 1
                                         If Not larrProcsAdmED(i32Index).credenciadoCafLista(i).credenciadoGidED Is Nothing Then
-                                            Dim lProcAdm As CafProcessoAdministrativoWS.credenciadoCafED = larrProcsAdmED(i32Index).credenciadoCafLista(i)
-                                            If lstrMunic Is Nothing Then lstrMunic = lProcAdm.credenciadoGidED.municipioED.k32NomeMunic
-                                            If lstrMunic.ToString <> lProcAdm.credenciadoGidED.municipioED.k32NomeMunic.ToString Then
+                                            Dim lCredenciado As CafProcessoAdministrativoWS.credenciadoCafED = larrProcsAdmED(i32Index).credenciadoCafLista(i)
+                                            If lstrMunic Is Nothing Then lstrMunic = lCredenciado.credenciadoGidED.municipioED.k32NomeMunic
+                                            If lstrMunic.ToString <> lCredenciado.credenciadoGidED.municipioED.k32NomeMunic.ToString Then
                                                 lboDiverso = True
                                             End If
-                                            lProcAdm = Nothing
                                         Else
                                             If Not larrProcsAdmED(i32Index).credenciadoCafLista(i).credenciadoProfissionalED Is Nothing Then
-                                                Dim lProcAdm As CafProcessoAdministrativoWS.credenciadoCafED = larrProcsAdmED(i32Index).credenciadoCafLista(i)
-                                                If lstrMunic Is Nothing Then lstrMunic = lProcAdm.credenciadoProfissionalED.municipioED.k32NomeMunic
-                                                If lstrMunic.ToString <> lProcAdm.credenciadoProfissionalED.municipioED.k32NomeMunic.ToString Then
+                                                Dim lCredenciado As CafProcessoAdministrativoWS.credenciadoCafED = larrProcsAdmED(i32Index).credenciadoCafLista(i)
+                                                If lstrMunic Is Nothing Then lstrMunic = lCredenciado.credenciadoProfissionalED.municipioED.k32NomeMunic
+                                                If lstrMunic.ToString <> lCredenciado.credenciadoProfissionalED.municipioED.k32NomeMunic.ToString Then
                                                     lboDiverso = True
                                                 End If
-                                                lProcAdm = Nothing
                                             End If
                                         End If
                                     Next
