@@ -101,9 +101,8 @@ Partial Public Class frmConsultaHistoricoGeral
             hist = client.listaHistoricoCredenciado(ed, propriedades)
 
             If Not hist Is Nothing Then
-                ' A Nothing result is treated as "no records". Otherwise the array is passed as
-                ' Object() to fill the list.
-                prListaHistorico.AddElemento(CType(hist, Object()), True)
+                ' A Nothing result is treated as "no records". Otherwise the array fills the list.
+                prListaHistorico.AddElemento(hist, True)
                 ' Details and repeat-offence criteria stay enabled only while the last search
                 ' returned rows. They are disabled in New and again on an empty result.
                 prListaHistorico.ItemMenu("btnDetalhes").Enabled = True
@@ -121,7 +120,7 @@ Partial Public Class frmConsultaHistoricoGeral
     End Sub
 
     Private Sub BtnDetalhes()
-        Dim goFormHist As frmHistoricoCredenciado
+        Dim oFormHist As frmHistoricoCredenciado
         Try
             If prListaHistorico.ItemEDSelecionado IsNot Nothing Then
                 With prListaHistorico.ItemEDSelecionado
@@ -129,32 +128,32 @@ Partial Public Class frmConsultaHistoricoGeral
                     ' match wins, so reordering these tests can change which form opens.
                     If .tipo.Contains("Programada") Then 'FrmHist
 
-                        goFormHist = New frmHistoricoCredenciado(prListaHistorico.ItemEDSelecionado.nroInt, True)
-                        goGeral.ShowForm(goFormHist, False)
+                        oFormHist = New frmHistoricoCredenciado(prListaHistorico.ItemEDSelecionado.nroInt, True)
+                        goGeral.ShowForm(oFormHist, False)
                     ElseIf .tipo.Contains("Expediente") Then 'automodulo expediente 
-                        Dim goPraCafExp As Object
+                        Dim oPraCafExp As Object
                         ' PegaAutoModulo returns Nothing when the module is not loaded. The call
                         ' is late-bound, so the method name is checked only at run time.
-                        goPraCafExp = goGeral.PegaAutoModulo("PRACAFEXP")
-                        If Not goPraCafExp Is Nothing Then
-                            goPraCafExp.AbrirFormExpediente(prListaHistorico.ItemEDSelecionado.nroInt, "D")
+                        oPraCafExp = goGeral.PegaAutoModulo("PRACAFEXP")
+                        If Not oPraCafExp Is Nothing Then
+                            oPraCafExp.AbrirFormExpediente(prListaHistorico.ItemEDSelecionado.nroInt, "D")
                         Else
                             goGeral.FunGen.Aviso("Automódulo PRACAFEXP não carregado.", Nothing)
                         End If
                     ElseIf .tipo.Contains("Processo") Then 'PRACAFPROCADM
 
-                        Dim goPraCafProcAdm As Object
-                        goPraCafProcAdm = goGeral.PegaAutoModulo("PRACAFPROCADM")
-                        If Not goPraCafProcAdm Is Nothing Then
-                            goPraCafProcAdm.AbrirDetalhesProcAdm(prListaHistorico.ItemEDSelecionado.nroInt)
+                        Dim oPraCafProcAdm As Object
+                        oPraCafProcAdm = goGeral.PegaAutoModulo("PRACAFPROCADM")
+                        If Not oPraCafProcAdm Is Nothing Then
+                            oPraCafProcAdm.AbrirDetalhesProcAdm(prListaHistorico.ItemEDSelecionado.nroInt)
                         Else
                             goGeral.FunGen.Aviso("Automódulo PRACAFPROCADM não carregado.", Nothing)
                         End If
                     ElseIf .tipo.Contains("Juízo") Then
-                        Dim goPraCafJuizoAdm As Object
-                        goPraCafJuizoAdm = goGeral.PegaAutoModulo("PRACAFJUIZOADM")
-                        If Not goPraCafJuizoAdm Is Nothing Then
-                            goPraCafJuizoAdm.AbrirFormDetalhesJuizo(prListaHistorico.ItemEDSelecionado.nroInt)
+                        Dim oPraCafJuizoAdm As Object
+                        oPraCafJuizoAdm = goGeral.PegaAutoModulo("PRACAFJUIZOADM")
+                        If Not oPraCafJuizoAdm Is Nothing Then
+                            oPraCafJuizoAdm.AbrirFormDetalhesJuizo(prListaHistorico.ItemEDSelecionado.nroInt)
                         Else
                             goGeral.FunGen.Aviso("Automódulo PRACAFJUIZOADM não carregado.", Nothing)
                         End If
@@ -172,11 +171,11 @@ Partial Public Class frmConsultaHistoricoGeral
 
     Private Sub btnProcuraCreden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcuraCreden.Click
         Try
-            Dim lo As New PRCAFLIB.frmPesquisaCredenciado
+            Dim pesquisa As New PRCAFLIB.frmPesquisaCredenciado
 
             ' Carrega os Criterios
 
-            Dim ed As PRCAFLIB.FiscalizacaoWS.fiscalizacaoED = lo.CarregaForm(PRCAFLIB.frmPesquisaCredenciado.enTipoPesquisaProfissional.TODOS)
+            Dim ed As PRCAFLIB.FiscalizacaoWS.fiscalizacaoED = pesquisa.CarregaForm(PRCAFLIB.frmPesquisaCredenciado.enTipoPesquisaProfissional.TODOS)
 
             If ed IsNot Nothing Then
                 If ed.credenciadoED IsNot Nothing Then
