@@ -8,28 +8,28 @@ Public Class frmHistoricoCredenciado
         Dim oFiscRN As New PRCAFLIB.FiscalizacaoWS.FiscalizacaoRNImplClient(GetBind(), GetEndpointAddress("Fiscalizacao"))
         gSubSetaDadosSessao(oFiscRN)
 
-        Dim oFisce As New PRCAFLIB.FiscalizacaoWS.fiscalizacaoED
-        oFisce.nroIntFiscalizacao = iNroIntFiscalizacao
+        Dim oFiscalizacao As New PRCAFLIB.FiscalizacaoWS.fiscalizacaoED
+        oFiscalizacao.nroIntFiscalizacao = iNroIntFiscalizacao
         ' Without this flag the serializer leaves the number out of the request.
-        oFisce.nroIntFiscalizacaoSpecified = True
+        oFiscalizacao.nroIntFiscalizacaoSpecified = True
         ' The server's record replaces the request object.
         Try
-            oFisce = oFiscRN.consulta(oFisce)
+            oFiscalizacao = oFiscRN.consulta(oFiscalizacao)
         Finally
             FechaCliente(oFiscRN)
         End Try
 
-        Dim oGruposED As PRCAFLIB.FiscalizacaoWS.grupoFiscalizadoED() = oFisce.gruposFiscalizados
+        Dim oGruposED As PRCAFLIB.FiscalizacaoWS.grupoFiscalizadoED() = oFiscalizacao.gruposFiscalizados
 
         If mostraHistAtual Then
-            Dim frDet As New PRCAFLIB.frmDetalhesDestinoFisc(oFisce)
+            Dim frDet As New PRCAFLIB.frmDetalhesDestinoFisc(oFiscalizacao)
             frDet.Anchor = AnchorStyles.Top
             ' Adding acts as Or only because Top and Left are separate bits.
             frDet.Anchor += AnchorStyles.Left
 
             pnlConteudo.Controls.Add(frDet)
         Else
-            Dim frDet As New PRCAFLIB.frmHistoricoOnline(oFisce)
+            Dim frDet As New PRCAFLIB.frmHistoricoOnline(oFiscalizacao)
             frDet.Anchor = AnchorStyles.Top
             frDet.Anchor += AnchorStyles.Left
 

@@ -31,10 +31,10 @@ Public Class frmReincidente
 
             Dim oHistFiscEDPropriedade As New PRCAFLIB.HistoricoFiscalizacaoWS.propriedadesLista
             Dim oFont As New Font(Me.Font, FontStyle.Bold)
-            ' Count is the top of the next group box on the form. CountLine is the vertical
+            ' iTopoGrupo is the top of the next group box on the form. iTopoLinha is the vertical
             ' position inside the current box.
-            Dim Count As Integer = 16
-            Dim CountLine As Integer = 16
+            Dim iTopoGrupo As Integer = 16
+            Dim iTopoLinha As Integer = 16
             Dim aListaHistReincidente() As PRCAFLIB.HistoricoFiscalizacaoWS.historicoReincidenteED
 
             aListaHistReincidente = oHistReincidenteRN.listaHistoricoReincidenteCredenciado(oHistReincidenteED, oHistFiscEDPropriedade)
@@ -47,22 +47,22 @@ Public Class frmReincidente
                 For Each oHistReincidente As PRCAFLIB.HistoricoFiscalizacaoWS.historicoReincidenteED In aListaHistReincidente
 
                     Dim gbHistReincidente As New GroupBox
-                    ' AutoSize lets each box grow to fit its labels. Count only estimates that
-                    ' height from CountLine.
+                    ' AutoSize lets each box grow to fit its labels. iTopoGrupo only estimates that
+                    ' height from iTopoLinha.
                     gbHistReincidente.AutoSize = True
-                    gbHistReincidente.Location = New Point(10, Count)
+                    gbHistReincidente.Location = New Point(10, iTopoGrupo)
                     Me.Controls.Add(gbHistReincidente)
 
-                    CountLine = 16
+                    iTopoLinha = 16
 
                     Dim lblCriterio As New Label
                     lblCriterio.Text = oHistReincidente.criterio
                     lblCriterio.AutoSize = True
                     lblCriterio.Font = oFont
-                    lblCriterio.Location = New Point(16, CountLine)
+                    lblCriterio.Location = New Point(16, iTopoLinha)
                     gbHistReincidente.Controls.Add(lblCriterio)
 
-                    CountLine += 30
+                    iTopoLinha += 30
 
                     ' A criterion whose listaReincidencias is Nothing throws here, and the whole
                     ' load goes to TrataErro.
@@ -71,52 +71,52 @@ Public Class frmReincidente
                         Dim lblFisc As New Label
                         lblFisc.Text = "Código: " & oFisc.fiscalizacao
                         lblFisc.AutoSize = True
-                        lblFisc.Location = New Point(16, CountLine)
+                        lblFisc.Location = New Point(16, iTopoLinha)
                         gbHistReincidente.Controls.Add(lblFisc)
 
                         Dim lblDataFisc As New Label
                         lblDataFisc.Text = "Data Abertura: " & oFisc.dataAbertura
                         lblDataFisc.AutoSize = True
-                        lblDataFisc.Location = New Point(150, CountLine)
+                        lblDataFisc.Location = New Point(150, iTopoLinha)
                         gbHistReincidente.Controls.Add(lblDataFisc)
 
                         Dim lblTpFisc As New Label
                         lblTpFisc.Text = "Tipo Fiscalização: " & oFisc.tipo
                         lblTpFisc.AutoSize = True
-                        lblTpFisc.Location = New Point(350, CountLine)
+                        lblTpFisc.Location = New Point(350, iTopoLinha)
                         gbHistReincidente.Controls.Add(lblTpFisc)
 
-                        CountLine += 15
+                        iTopoLinha += 15
 
                         Dim lblDestino As New Label
                         lblDestino.Text = "Destino: " & oFisc.destino
                         lblDestino.AutoSize = True
-                        lblDestino.Location = New Point(16, CountLine)
+                        lblDestino.Location = New Point(16, iTopoLinha)
                         gbHistReincidente.Controls.Add(lblDestino)
 
                         Dim lblAvaliacao As New Label
                         lblAvaliacao.Text = "Avaliação: " & oFisc.avaliacao
                         lblAvaliacao.AutoSize = True
-                        lblAvaliacao.Location = New Point(150, CountLine)
+                        lblAvaliacao.Location = New Point(150, iTopoLinha)
                         gbHistReincidente.Controls.Add(lblAvaliacao)
 
-                        CountLine += 15
+                        iTopoLinha += 15
 
                         Dim lblDescricao As New Label
                         lblDescricao.Text = "Descrição: " & oFisc.descricao
                         lblDescricao.AutoSize = True
-                        lblDescricao.Location = New Point(16, CountLine)
+                        lblDescricao.Location = New Point(16, iTopoLinha)
                         gbHistReincidente.Controls.Add(lblDescricao)
 
                         ' The description label's own height is used, so a longer description
                         ' pushes the next inspection down. For one inspection with a 13-pixel
                         ' description: 16+30+15+15+13+20 = 109, and the next box starts at
                         ' 16+109+10 = 135.
-                        CountLine += lblDescricao.Height + 20
+                        iTopoLinha += lblDescricao.Height + 20
 
                     Next
 
-                    Count += CountLine + 10
+                    iTopoGrupo += iTopoLinha + 10
                     ' Together with MaximumSize (805x500) and AutoScroll, the form grows up to 500
                     ' pixels high and then scrolls.
                     Me.AutoSize = True
