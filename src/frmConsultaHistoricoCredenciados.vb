@@ -165,7 +165,7 @@ Public Class frmConsultaHistoricoCredenciados
                 Dim codCredenciado As Integer = CInt(cboTipoCredenciado.SelectedItem.CodigoTpCredenciado)
                 ' Type code 14 goes in tpProfisKgid206 and every other code in tpCredenKgid213.
                 ' The display code also uses 14 to pick credenciadoProfissionalED.
-                If codCredenciado = 14 Then
+                If codCredenciado = Geral.TPCreden.eDespachante Then
                     oEmpresaED.tpProfisKgid206 = codCredenciado
                     ' The WCF serializer only sends a value-type field when its matching Specified
                     ' flag is True. Without it, the filter would be dropped.
@@ -230,7 +230,7 @@ Public Class frmConsultaHistoricoCredenciados
                             sCelulas(1, iCont) = oFiscalizacao.credenciadoED.k200CodCliente & " - " & oFiscalizacao.credenciadoED.k200NomeAbrev
                         ElseIf oFiscalizacao.tpCredenKgid213 = 0 Then
 
-                            If oFiscalizacao.tpProfisKgid206 = 14 Then
+                            If oFiscalizacao.tpProfisKgid206 = Geral.TPCreden.eDespachante Then
                                 sCelulas(1, iCont) = oFiscalizacao.credenciadoProfissionalED.k205Nome
                             Else
                                 sCelulas(1, iCont) = oFiscalizacao.credenciadoED.k200RzSocial
@@ -272,7 +272,7 @@ Public Class frmConsultaHistoricoCredenciados
 
                         'Regiao
                         sCelulas(5, iCont) = ""
-                        If oFiscalizacao.tpProfisKgid206 = 14 Then
+                        If oFiscalizacao.tpProfisKgid206 = Geral.TPCreden.eDespachante Then
                             If Not oFiscalizacao.credenciadoProfissionalED.municipioED Is Nothing Then
                                 sCelulas(5, iCont) = oFiscalizacao.credenciadoProfissionalED.municipioED.nomeMunicipioSede & " - " & oFiscalizacao.credenciadoProfissionalED.municipioED.codigoRegiao
                             End If

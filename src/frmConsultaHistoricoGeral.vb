@@ -45,7 +45,7 @@ Partial Public Class frmConsultaHistoricoGeral
                 codTipoCred = prTipoCredenciado.cmbTipoCredenciado.SelectedItem.CodigoTpCredenciado
                 ' Code 14 goes into the professional-type field and any other code into the
                 ' provider-type field. Only one of the two is ever set.
-                If codTipoCred = 14 Then
+                If codTipoCred = Geral.TPCreden.eDespachante Then
                     ed.tpProfisKgid206 = codTipoCred
                     ' The XML serializer omits a value-type field unless its Specified flag is
                     ' True, so without this line the filter would not be sent.

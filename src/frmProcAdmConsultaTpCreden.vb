@@ -103,7 +103,7 @@ Public Class frmProcAdmConsultaTpCreden
                 Dim i32CodTipoCreden As Integer = cboTipoCredenciado.SelectedItem.CodigoTpCredenciado
                 ' Code 14 is sent in the professional-type field, and every other code goes in the
                 ' accreditation-type field. Only one of the two is ever set.
-                If i32CodTipoCreden = 14 Then
+                If i32CodTipoCreden = Geral.TPCreden.eDespachante Then
                     lProcAdmED.credenciadoEDPesquisa.tpProfisKgid206 = i32CodTipoCreden
                     ' WCF serializes an optional value field only when its Specified flag is True.
                     ' Without the flag, the filter would not reach the service.
