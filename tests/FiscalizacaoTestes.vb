@@ -1,4 +1,4 @@
-' Jobs 3 to 6: Consulta Histórico de Fiscalização (frmConsultaHistoricoCredenciados).
+' Consulta Histórico de Fiscalização (frmConsultaHistoricoCredenciados).
 Public Class FiscalizacaoTestes
     Inherits TesteTela
 

@@ -1,4 +1,4 @@
-' Jobs 1 and 2: the host enables the module's menus and opens the form of each menu.
+' The host enables the module's menus and opens the form of each menu.
 Public Class GeralTestes
     Inherits TesteTela
 

@@ -1,4 +1,4 @@
-' Jobs 9 to 12: Consulta Histórico Geral (frmConsultaHistoricoGeral), Critério Reincidente
+' Consulta Histórico Geral (frmConsultaHistoricoGeral), Critério Reincidente
 ' (frmReincidente) and its report.
 Public Class HistoricoGeralTestes
     Inherits TesteTela

@@ -1,4 +1,4 @@
-' Jobs 7 and 8: Consulta Processo Administrativo (frmProcAdmConsultaTpCreden).
+' Consulta Processo Administrativo (frmProcAdmConsultaTpCreden).
 Public Class ProcessoAdmTestes
     Inherits TesteTela
 
