@@ -153,7 +153,7 @@ Public Class frmConsultaHistoricoCredenciados
             ' Session data is applied to this new proxy before pesquisaFiscalizacao is called.
             CCafGen.gSubSetaDadosSessao(WSProxy)
 
-            Dim oEmpresaED As FiscalizacaoWS.fiscalizacaoED = New FiscalizacaoWS.fiscalizacaoED
+            Dim oPesquisaED As FiscalizacaoWS.fiscalizacaoED = New FiscalizacaoWS.fiscalizacaoED
             Dim oPropriedades As New FiscalizacaoWS.propriedadesLista
             Dim bTemCriterio As Boolean = False
 
@@ -162,17 +162,17 @@ Public Class frmConsultaHistoricoCredenciados
             oPropriedades.quantidade = iQTDCont
 
             If Not cboTipoCredenciado.SelectedItem Is Nothing And Not cboTipoCredenciado.Text.Equals("") Then
-                Dim codCredenciado As Integer = CInt(cboTipoCredenciado.SelectedItem.CodigoTpCredenciado)
+                Dim codTipoCredenciado As Integer = CInt(cboTipoCredenciado.SelectedItem.CodigoTpCredenciado)
                 ' Type code 14 goes in tpProfisKgid206 and every other code in tpCredenKgid213.
                 ' The display code also uses 14 to pick credenciadoProfissionalED.
-                If codCredenciado = Geral.TPCreden.eDespachante Then
-                    oEmpresaED.tpProfisKgid206 = codCredenciado
+                If codTipoCredenciado = Geral.TPCreden.eDespachante Then
+                    oPesquisaED.tpProfisKgid206 = codTipoCredenciado
                     ' The WCF serializer only sends a value-type field when its matching Specified
                     ' flag is True. Without it, the filter would be dropped.
-                    oEmpresaED.tpProfisKgid206Specified = True
+                    oPesquisaED.tpProfisKgid206Specified = True
                 Else
-                    oEmpresaED.tpCredenKgid213 = codCredenciado
-                    oEmpresaED.tpCredenKgid213Specified = True
+                    oPesquisaED.tpCredenKgid213 = codTipoCredenciado
+                    oPesquisaED.tpCredenKgid213Specified = True
                 End If
                 bTemCriterio = True
             End If
@@ -181,11 +181,11 @@ Public Class frmConsultaHistoricoCredenciados
             ' and a professional sends document number plus state.
             If Not txtCredenciado.Tag Is Nothing Then
                 If TypeOf txtCredenciado.Tag Is FiscalizacaoWS.credenciadoED Then
-                    oEmpresaED.codClienteKgid200 = txtCredenciado.Tag.k200CodCliente
+                    oPesquisaED.codClienteKgid200 = txtCredenciado.Tag.k200CodCliente
                     bTemCriterio = True
                 ElseIf TypeOf txtCredenciado.Tag Is FiscalizacaoWS.credenciadoProfissionalED Then
-                    oEmpresaED.docIdentKgid205 = txtCredenciado.Tag.k205DocIdent
-                    oEmpresaED.ufDocIdentKgid205 = txtCredenciado.Tag.k205UfDocIdent
+                    oPesquisaED.docIdentKgid205 = txtCredenciado.Tag.k205DocIdent
+                    oPesquisaED.ufDocIdentKgid205 = txtCredenciado.Tag.k205UfDocIdent
                     bTemCriterio = True
                 End If
             End If
@@ -193,8 +193,8 @@ Public Class frmConsultaHistoricoCredenciados
             If Not cmbMunicipio.SelectedItem Is Nothing And Not cmbMunicipio.Text.Trim.Equals("") Then
                 ' SelectedItem is Object, so codigoMunicipio is resolved at run time. An item of
                 ' another type fails here.
-                oEmpresaED.codMunicipioPesquisa = cmbMunicipio.SelectedItem.codigoMunicipio
-                oEmpresaED.codMunicipioPesquisaSpecified = True
+                oPesquisaED.codMunicipioPesquisa = cmbMunicipio.SelectedItem.codigoMunicipio
+                oPesquisaED.codMunicipioPesquisaSpecified = True
                 bTemCriterio = True
             End If
 
@@ -203,7 +203,7 @@ Public Class frmConsultaHistoricoCredenciados
                 Exit Sub
             End If
 
-            Dim listaFiscalizacoes() As FiscalizacaoWS.fiscalizacaoED = WSProxy.pesquisaFiscalizacao(oEmpresaED, oPropriedades)
+            Dim listaFiscalizacoes() As FiscalizacaoWS.fiscalizacaoED = WSProxy.pesquisaFiscalizacao(oPesquisaED, oPropriedades)
 
             If Not listaFiscalizacoes Is Nothing Then
 

@@ -39,27 +39,27 @@ Public Class frmProcAdmConsultaTpCreden
         Try
 
             Dim lFormPesquisa As New frmPesquisaCredenciado
-            Dim lClassPesquisa As FiscalizacaoWS.fiscalizacaoED = Nothing
+            Dim lResultadoPesquisa As FiscalizacaoWS.fiscalizacaoED = Nothing
 
             ' With no type chosen, or the first entry selected, the lookup is not restricted to
             ' one accreditation type.
             If (Me.cboTipoCredenciado.SelectedIndex <= 0) Then
-                lClassPesquisa = lFormPesquisa.CarregaForm("CONS-PROC-ADM", frmPesquisaCredenciado.enTipoPesquisaProfissional.Ambos)
+                lResultadoPesquisa = lFormPesquisa.CarregaForm("CONS-PROC-ADM", frmPesquisaCredenciado.enTipoPesquisaProfissional.Ambos)
             Else
-                lClassPesquisa = lFormPesquisa.CarregaForm("CONS-PROC-ADM", Me.cboTipoCredenciado.SelectedItem, frmPesquisaCredenciado.enTipoPesquisaProfissional.Ambos)
+                lResultadoPesquisa = lFormPesquisa.CarregaForm("CONS-PROC-ADM", Me.cboTipoCredenciado.SelectedItem, frmPesquisaCredenciado.enTipoPesquisaProfissional.Ambos)
             End If
 
             ' The previous choice is cleared first, so a cancelled or empty lookup leaves no party
             ' filter behind.
             Me.txtCredenciado.Text = ""
             Me.txtCredenciado.Tag = Nothing
-            If Not lClassPesquisa Is Nothing Then
-                If Not lClassPesquisa.credenciadoED Is Nothing Then
-                    Me.txtCredenciado.Tag = lClassPesquisa.credenciadoED
-                    Me.txtCredenciado.Text = lClassPesquisa.credenciadoED.k200NomeAbrev
-                ElseIf Not lClassPesquisa.credenciadoProfissionalED Is Nothing Then
-                    Me.txtCredenciado.Tag = lClassPesquisa.credenciadoProfissionalED
-                    Me.txtCredenciado.Text = lClassPesquisa.credenciadoProfissionalED.k205Nome
+            If Not lResultadoPesquisa Is Nothing Then
+                If Not lResultadoPesquisa.credenciadoED Is Nothing Then
+                    Me.txtCredenciado.Tag = lResultadoPesquisa.credenciadoED
+                    Me.txtCredenciado.Text = lResultadoPesquisa.credenciadoED.k200NomeAbrev
+                ElseIf Not lResultadoPesquisa.credenciadoProfissionalED Is Nothing Then
+                    Me.txtCredenciado.Tag = lResultadoPesquisa.credenciadoProfissionalED
+                    Me.txtCredenciado.Text = lResultadoPesquisa.credenciadoProfissionalED.k205Nome
                 End If
             End If
 
