@@ -198,15 +198,6 @@ Public Class frmProcAdmConsultaTpCreden
                                     ' the last process's value otherwise.
                                     Dim lstrMunic As String = Nothing
 
-                                    If Not larrProcsAdmED(i32Index).credenciadoCafLista(0).credenciadoGidED Is Nothing Then
-                                        lstrMunic = larrProcsAdmED(i32Index).credenciadoCafLista(0).credenciadoGidED.municipioED.k32NomeMunic
-                                    Else
-                                        If Not larrProcsAdmED(i32Index).credenciadoCafLista(0).credenciadoProfissionalED Is Nothing Then
-                                            lstrMunic = larrProcsAdmED(i32Index).credenciadoCafLista(0).credenciadoProfissionalED.municipioED.k32NomeMunic
-                                        End If
-
-                                    End If
-
                                     For i As Integer = 0 To larrProcsAdmED(i32Index).credenciadoCafLista.Length - 1
                                         If Not larrProcsAdmED(i32Index).credenciadoCafLista(i).credenciadoGidED Is Nothing Then
                                             Dim lCredenciado As CafProcessoAdministrativoWS.credenciadoCafED = larrProcsAdmED(i32Index).credenciadoCafLista(i)
